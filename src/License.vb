@@ -155,7 +155,7 @@ Public Class License
 
                     ' The mail goes out last, after the row, licence file and registry value are
                     ' stored.
-                    Spedisci_Email(Decript_Passw("pc2osiiXIItRULklSYZ0CZcvmm+6pgw/"), "New registration SolteRa", Text_Email)
+                    Spedisci_Email(Decript_Passw("nPsjmIL3+6OPdLESJBlJqG7BWu7aqIZJRRqaCMILkrM="), "New registration SolteRa", Text_Email)
 
                     'imposta modalita registrazione - disabilita pagina invio dati
                     Gruppo_Licenza.Enabled = False
@@ -302,7 +302,7 @@ Public Class License
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         ' Checked on every keystroke, so the window opens the moment the text matches in full.
-        If TextBox1.Text = Decript_Passw("WszoORaRbu9/8RSRER+C+C==") Then
+        If TextBox1.Text = Decript_Passw("LB8GfLAkb7W08I+mdqjX8A==") Then
             WebUpdate.Show()
         End If
     End Sub

@@ -14,8 +14,8 @@ Module Module1
     Public Program_Path As String
     Private m_bKey() As Byte
     Private m_bIV() As Byte
-    Private Const Str_KRY As String = "<base64-3des-key>"
-    Private Const str_KRYV As String = "<base64-3des-iv>"
+    Private Const Str_KRY As String = "YGvwCBme01GOrzo3gOUpTQ=="
+    Private Const str_KRYV As String = "y11mVd0b+94="
 
     Public DB_CUBRID As CUBRIDConnection
     Public XSerial_Solvivex As String
@@ -35,7 +35,7 @@ Module Module1
     Public Pms_Check_In As String
     Public Pms_Check_OUT As String
     Public Pms_Msg As String
-    Public myConnectionString_MySql As String = "server=mysql.dbhost.example;" & "uid=" & Decript_Passw("<encrypted-db-user>") & ";" & "pwd=" & Decript_Passw("<encrypted-db-password>") & ";" & "database=" & Decript_Passw("<encrypted-db-name>") & ";"
+    Public myConnectionString_MySql As String = "server=mysql.dbhost.example;" & "uid=" & Decript_Passw("37lXaRr8duSkoRFaGrtuRQ==") & ";" & "pwd=" & Decript_Passw("k8qSeLqb2mQzLOVCdVn5XQ==") & ";" & "database=" & Decript_Passw("37lXaRr8duTZpEOg4ru1cg==") & ";"
     Public DB_MySQL As New MySqlConnection()
     Public DB_OLE As New System.Data.OleDb.OleDbConnection
     Public Connection_String_DB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\db_cfg.mdb;Persist Security Info=True"
@@ -308,12 +308,12 @@ Module Module1
 
     Public Sub Spedisci_Email(ByVal Destinatario As String, ByVal Oggetto As String, ByVal Messaggio As String)
         Dim mittente As New MailAddress(Destinatario)
-        Dim indirizzo_sistema As New MailAddress(Decript_Passw("<encrypted-smtp-account>"))
+        Dim indirizzo_sistema As New MailAddress(Decript_Passw("4r3xv2NpzoZ4XBMHlVZRWhC6r0cBppqDaCBI7ZzDUiCwGyM1rXPNZA=="))
         Dim messaggi As New MailMessage(indirizzo_sistema, mittente)
         messaggi.IsBodyHtml = False
         messaggi.Subject = Oggetto
         messaggi.Body = Messaggio
-        Dim smtpdetail As New NetworkCredential(Decript_Passw("<encrypted-smtp-account>"), Decript_Passw("<encrypted-smtp-password>"))
+        Dim smtpdetail As New NetworkCredential(Decript_Passw("4r3xv2NpzoZ4XBMHlVZRWhC6r0cBppqDaCBI7ZzDUiCwGyM1rXPNZA=="), Decript_Passw("L2cRn/bjj20xDw4m7onsvw=="))
         Dim spedisci As New SmtpClient("authsmtp.mailhost.example")
         spedisci.UseDefaultCredentials = True
         spedisci.Port = 25
@@ -478,9 +478,9 @@ Module Module1
         Dim update_version As Boolean = False
         Dim V_Web As String
         Try
-            Dim Password_FTPSER = Decript_Passw("<encrypted-ftp-password>")
+            Dim Password_FTPSER = Decript_Passw("PB0CMfF1LmQC0yXhcAINng==")
             Dim request As Net.FtpWebRequest = DirectCast(Net.FtpWebRequest.Create("ftp://" & IP_Web_Update & "/update.tb"), Net.FtpWebRequest)
-            request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("<encrypted-ftp-password>"))
+            request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("PB0CMfF1LmQC0yXhcAINng=="))
             request.KeepAlive = False
             request.UseBinary = True
             request.Method = Net.WebRequestMethods.Ftp.DownloadFile
@@ -531,7 +531,7 @@ Module Module1
         objWriter.Close()
         Try
             Dim request As Net.FtpWebRequest = DirectCast(Net.FtpWebRequest.Create("ftp://" & IP_Web_Update & "/update.exe"), Net.FtpWebRequest)
-            request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("<encrypted-ftp-password>"))
+            request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("PB0CMfF1LmQC0yXhcAINng=="))
             request.KeepAlive = False
             request.UseBinary = True
             request.Method = Net.WebRequestMethods.Ftp.DownloadFile
@@ -558,7 +558,7 @@ Module Module1
         End Try
         Try
             Dim request As Net.FtpWebRequest = DirectCast(Net.FtpWebRequest.Create("ftp://" & IP_Web_Update & "/Web_Update.exe"), Net.FtpWebRequest)
-            request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("<encrypted-ftp-password>"))
+            request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("PB0CMfF1LmQC0yXhcAINng=="))
             request.KeepAlive = False
             request.UseBinary = True
             request.Method = Net.WebRequestMethods.Ftp.DownloadFile

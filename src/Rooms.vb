@@ -66,11 +66,11 @@ Public Class Rooms
             ' partial matches are not.
             If Search_Room2.Text = "" Then
                 row = Datatable_Rooms2.NewRow
-                Datatable_Rooms2.Rows.Add(Datatable_Rooms(i)(0))
+                Datatable_Rooms2.Rows.Add(Datatable_Rooms.Rows(i)(0))
             Else
-                If Datatable_Rooms(i)(0) = Search_Room2.Text Then
+                If Datatable_Rooms.Rows(i)(0) = Search_Room2.Text Then
                     row = Datatable_Rooms2.NewRow
-                    Datatable_Rooms2.Rows.Add(Datatable_Rooms(i)(0))
+                    Datatable_Rooms2.Rows.Add(Datatable_Rooms.Rows(i)(0))
                 End If
 
             End If
