@@ -462,7 +462,8 @@ Module Module1
         Dim Connessione_Internet As Boolean = False
         Try
             For Conta_Ping = 0 To 4
-                If My.Computer.Network.Ping("8.8.8.8") = True Then
+                ' SOLTERA_PING_HOST names the host to ping; 8.8.8.8 when it is unset.
+                If My.Computer.Network.Ping(If(Environment.GetEnvironmentVariable("SOLTERA_PING_HOST"), "8.8.8.8")) = True Then
                     Connessione_Internet = True
                     Exit For
                 End If
@@ -505,7 +506,7 @@ Module Module1
             FileOpen(1, Program_Path & "\WebUpdate\test.tb", OpenMode.Input)
             V_Web = LineInput(1)
             FileClose(1)
-            FileOpen(2, Program_Path & "\webupdate\update.tb", OpenMode.Input)
+            FileOpen(2, Program_Path & "\WebUpdate\update.tb", OpenMode.Input)
             Versione_Software = LineInput(2)
             FileClose(2)
         Catch ex As Exception

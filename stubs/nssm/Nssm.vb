@@ -5,7 +5,7 @@
 ' remove NAME confirm.
 Module Nssm
     Function Main(args As String()) As Integer
-        Dim kept As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "nssm.services")
+        Dim kept As String = Path.Combine(Folder(), "nssm.services")
         Dim services As New List(Of String())
         If File.Exists(kept) Then
             services = File.ReadAllLines(kept).Select(Function(l) l.Split("|"c)).Where(Function(f) f.Length = 4).ToList()
@@ -34,5 +34,11 @@ Module Nssm
         File.WriteAllLines(kept, services.Select(Function(f) String.Join("|", f)))
         Console.WriteLine(args(1) & ": " & args(0) & " done")
         Return 0
+    End Function
+
+    ' The program starts this exe by a path with backslashes (Program_Path & "\..."), which Mono's
+    ' base directory does not split: the folder is taken from the path with them turned.
+    Function Folder() As String
+        Return Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, "/"c))
     End Function
 End Module
