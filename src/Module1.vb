@@ -315,7 +315,6 @@ Module Module1
         messaggi.Body = Messaggio
         Dim smtpdetail As New NetworkCredential(Decript_Passw("4r3xv2NpzoZ4XBMHlVZRWhC6r0cBppqDaCBI7ZzDUiCwGyM1rXPNZA=="), Decript_Passw("L2cRn/bjj20xDw4m7onsvw=="))
         Dim spedisci As New SmtpClient("authsmtp.mailhost.example")
-        spedisci.UseDefaultCredentials = True
         spedisci.Port = 25
         spedisci.Credentials = smtpdetail
         spedisci.EnableSsl = False
@@ -437,9 +436,8 @@ Module Module1
         If Demo_Active = False Then Start_Form.Label_d.Text = "0"
         Try
             Dim Nomi_2(2) As String
-            XStringa_T3_T = Decript_Passw(XStringa_T3_T)
-
-            Nomi_2 = XStringa_T3_T.Split("|")
+            ' Decrypted into the split only: XStringa_T3_T keeps its ciphertext for the next check.
+            Nomi_2 = Decript_Passw(XStringa_T3_T).Split("|")
             If Nomi_2(0) = getMacAddress() Then
                 If Nomi_2(1) = XEmail_Company Then
                     Start_Form.Label_d.Text = DateDiff("d", Now, CDate(Nomi_2(2)))

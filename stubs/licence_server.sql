@@ -1,5 +1,7 @@
 -- Stand-in schema of the vendor's registration and licence server (MariaDB). It always refuses:
 -- the serial table stays empty, and nothing writes into it.
+-- MariaDB 10.10+ lists collations without ids, which MySql.Data cannot read; this mode gives them ids.
+SET GLOBAL old_mode = 'NO_NULL_COLLATION_IDS';
 CREATE DATABASE IF NOT EXISTS soltera_licenze;
 CREATE USER IF NOT EXISTS 'soltera_reg'@'localhost' IDENTIFIED BY '12rhL1bG1RkW';
 CREATE USER IF NOT EXISTS 'soltera_reg'@'127.0.0.1' IDENTIFIED BY '12rhL1bG1RkW';

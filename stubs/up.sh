@@ -32,7 +32,7 @@ start() { # name port command...
   nohup "$@" > "/tmp/soltera-$name.log" 2>&1 &
   for i in $(seq 20); do (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && return 0; sleep 0.5; done
 }
-start smtp 25 /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:25
+start smtp 25 /usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:25
 start ftp 2121 /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -u ftp_hi -P ubwubJb8mq8z -d "$root/stubs/ftp"
 start lynk 8080 mono "$root/stubs/LynkServer/bin/Debug/LynkServer.exe" 8080
 if [ -z "$DISPLAY" ]; then

@@ -43,8 +43,10 @@ Public Module Harness
     End Sub
 
     ' Runs the calling test again in a child process at the given stage; returns its output.
-    Function RunChild(stageName As String, Optional expectExit As Integer = 0, <CallerMemberName> Optional test As String = "") As String
-        Dim start As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ --child " & New StackTrace().GetFrame(1).GetMethod().DeclaringType.FullName & " " & test)
+    Function RunChild(stageName As String, Optional expectExit As Integer = 0, <CallerMemberName> Optional test As String = "",
+                      Optional testClass As Type = Nothing) As String
+        testClass = If(testClass, New StackTrace().GetFrame(1).GetMethod().DeclaringType)
+        Dim start As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ --child " & testClass.FullName & " " & test)
         start.UseShellExecute = False
         start.RedirectStandardOutput = True
         start.RedirectStandardError = True
@@ -69,6 +71,25 @@ Public Module Harness
             "<Language_App>" & language & "</Language_App><Check_PMS_Time>40</Check_PMS_Time><Log_File>" & logFile & "</Log_File></Data>")
     End Sub
 
+    ' Writes the PMS settings as Config_PMS does, for the layouts that src/db_cfg.sql ships, with
+    ' export.txt in the program folder as the PMS export file.
+    Sub WritePmsSettings(Optional separated As Boolean = True, Optional deleteExport As Boolean = True)
+        Dim s As String = SolteRa.Module1.SEP
+        Dim checkIn As String = If(separated, "True|GI|;|2|3|True|4|True|5", "True|GI| |2|6|True|21|True|36")
+        Dim message As String = If(separated, "True|XM|;|2|3", "True|XM| |2|6")
+        File.WriteAllText(Path.Combine(Folder, "option_pms.xml"),
+            "<?xml version=""1.0"" encoding=""utf-8""?><Data><File_Shared>" & Path.Combine(Folder, "export.txt") & "</File_Shared>" &
+            "<File_Rooms>" & deleteExport & s & Path.Combine(Folder, "option_rooms.inf") & "</File_Rooms>" &
+            "<PMS_Check_IN>" & checkIn.Replace("|", s) & "</PMS_Check_IN>" &
+            "<PMS_Check_OUT>" & If(separated, "True|GO|;|2", "True|GO| |2").Replace("|", s) & "</PMS_Check_OUT>" &
+            "<PMS_Send_MSG>" & message.Replace("|", s) & "</PMS_Send_MSG><Separator_TYPE>" & separated & "</Separator_TYPE></Data>")
+    End Sub
+
+    ' The trial days that the start shows after today's registration (DateDiff of Module1).
+    Function TrialDays() As String
+        Return CStr(DateDiff(DateInterval.Day, Now, Today.AddDays(16)))
+    End Function
+
     ' Shows the main window as the program's start does and lets its load and first PMS run finish.
     Function StartProgram(Optional waitMs As Integer = 500) As Start_Form
         Dim main As Start_Form = SolteRa.My.MyProject.Forms.Start_Form
@@ -88,7 +109,12 @@ Public Module Harness
     End Sub
 
     ' Answers every message box with the button of that text, keeping each message in Messages.
+    Private Reply As String
+    Private Answering As Boolean
     Sub Answer(buttonText As String)
+        Reply = buttonText
+        If Answering Then Return
+        Answering = True
         Dim timer As New Timer() With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
@@ -97,7 +123,7 @@ Public Module Harness
                     Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     Messages.Add(CStr(text.GetValue(box)))
                     Console.WriteLine("MsgBox: " & Messages.Last())
-                    box.Controls.OfType(Of Button)().First(Function(b) b.Text = buttonText).PerformClick()
+                    box.Controls.OfType(Of Button)().First(Function(b) b.Text = Reply).PerformClick()
                 Next
             End Sub
         timer.Start()
@@ -120,6 +146,23 @@ Public Module Harness
         form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
         Pump(200)
     End Sub
+
+    ' Registers this program as a user does (License at the first start), so the trial runs.
+    Function Register() As String
+        Reset()
+        WriteSettings()
+        Return RunChild("register", test:=NameOf(LicenseTests.Registration_stores_the_customer_and_starts_the_trial), testClass:=GetType(LicenseTests))
+    End Function
+
+    ' Asks the licence server stand-in (MariaDB, as root on this machine).
+    Function Query(sql As String) As String
+        Dim start As New ProcessStartInfo("mysql", "-N -B -e """ & sql & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using mysql As Process = Process.Start(start)
+            Dim output As String = mysql.StandardOutput.ReadToEnd().Trim()
+            mysql.WaitForExit()
+            Return output
+        End Using
+    End Function
 
     Function ReadFile(name As String) As String
         Return File.ReadAllText(Path.Combine(Folder, name))
