@@ -38,7 +38,9 @@ Public Module Harness
         For Each log As String In Directory.GetFiles(Folder, "*.log")
             File.Delete(log)
         Next
-        File.Copy(Path.Combine(Folder, "../../../src/WebUpdate/languages.xml"), Path.Combine(Folder, "WebUpdate/languages.xml"), True)
+        For Each name As String In {"WebUpdate/languages.xml", "WebUpdate/update.tb"}
+            File.Copy(Path.Combine(Folder, "../../../src", name), Path.Combine(Folder, name), True)
+        Next
         Registry = Path.Combine(Path.GetTempPath(), "soltera-registry-" & Guid.NewGuid().ToString("N"))
     End Sub
 
