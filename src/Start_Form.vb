@@ -621,7 +621,7 @@ Public Class Start_Form
     End Sub
 
     Private Sub Timer_log_Tick(sender As Object, e As EventArgs) Handles Timer_log.Tick
-        Dim Path_File_Log As String = Program_Path & Format(Now, "dd-MM-yyyy") & ".log"
+        Dim Path_File_Log As String = Program_Path & "\" & Format(Now, "dd-MM-yyyy") & ".log"
         ' With file logging off, the buffer is still emptied every 10 s, so it does not keep
         ' growing.
         If Logging_To_File = False Then

@@ -66,9 +66,9 @@ Public Module Harness
 
     ' Writes the main settings as Main_Config does; the update server is down unless named.
     Sub WriteSettings(Optional language As String = "English", Optional system As String = "Lynk Reach 4 IP",
-                      Optional webUpdate As String = "127.0.0.1:1", Optional logFile As String = "False")
+                      Optional webUpdate As String = "127.0.0.1:1", Optional logFile As String = "False", Optional port As String = "8080")
         File.WriteAllText(Path.Combine(Folder, "option2.xml"),
-            "<?xml version=""1.0"" encoding=""utf-8""?><Data><Lynk_Server>127.0.0.1</Lynk_Server><Port_Server>8080</Port_Server>" &
+            "<?xml version=""1.0"" encoding=""utf-8""?><Data><Lynk_Server>127.0.0.1</Lynk_Server><Port_Server>" & port & "</Port_Server>" &
             "<Server_Web_Update>" & webUpdate & "</Server_Web_Update><Samsung_System>" & system & "</Samsung_System>" &
             "<Language_App>" & language & "</Language_App><Check_PMS_Time>40</Check_PMS_Time><Log_File>" & logFile & "</Log_File></Data>")
     End Sub
