@@ -19,7 +19,7 @@ Public Class PmsLinkTests
         If Stage() = "" Then
             Register()
             WritePmsSettings(separated:=True)
-            File.WriteAllLines(Path.Combine(Folder, "export.txt"), {"GI;101;Mario;Rossi;GER", "GO;102", "XM;101;Welcome"})
+            File.WriteAllLines(Path.Combine(Folder, "export.txt"), {"GI;101;Mario;Rossi;GER", "GO;109", "XM;101;Welcome"})
             Dim since As Integer = LynkRequests()
             RunChild("run")
             Assert.False(File.Exists(Path.Combine(Folder, "export.txt")))
@@ -30,7 +30,7 @@ Public Class PmsLinkTests
         Dim log As String = RunFirstCheck("Send Message to Room:101").TxT_log.Text
         Assert.Contains("Send ACK to Server - Result from server: Success", log)
         Assert.Contains("Send Check-IN Mario Rossi Room:101 GER - Result from server: Success", log)
-        Assert.Contains("Send Check-OUT soft Room:102 - Result from server: Room unoccupied", log)
+        Assert.Contains("Send Check-OUT soft Room:109 - Result from server: Room unoccupied", log)
         Assert.Contains("Send Message to Room:101 - Result from server: Success", log)
     End Sub
 
