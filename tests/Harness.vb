@@ -166,6 +166,16 @@ Public Module Harness
         End Using
     End Function
 
+    ' How many requests the TV server stand-in has printed so far.
+    Function LynkRequests() As Integer
+        Return File.ReadAllLines("/tmp/soltera-lynk.log").Length
+    End Function
+
+    ' The requests the TV server stand-in printed after the first `since`.
+    Function NewLynkRequests(since As Integer) As String
+        Return String.Join(vbLf, File.ReadAllLines("/tmp/soltera-lynk.log").Skip(since))
+    End Function
+
     Function ReadFile(name As String) As String
         Return File.ReadAllText(Path.Combine(Folder, name))
     End Function

@@ -97,9 +97,9 @@ Public Class LicenseTests
             WriteSettings()
             WritePmsSettings()
             File.WriteAllText(Path.Combine(Folder, "export.txt"), "GI;101;Mario;Rossi;ENG" & vbCrLf)
-            Dim requests As Integer = File.ReadAllLines("/tmp/soltera-lynk.log").Length
+            Dim requests As Integer = LynkRequests()
             RunChild("run")
-            Assert.Equal(requests, File.ReadAllLines("/tmp/soltera-lynk.log").Length)
+            Assert.Equal(requests, LynkRequests())
             Assert.True(File.Exists(Path.Combine(Folder, "export.txt")))
             Return
         End If

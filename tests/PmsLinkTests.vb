@@ -1,12 +1,4 @@
 Public Class PmsLinkTests
-    Private Shared Function LynkRequests() As Integer
-        Return File.ReadAllLines("/tmp/soltera-lynk.log").Length
-    End Function
-
-    Private Shared Function NewLynkRequests(since As Integer) As String
-        Return String.Join(vbLf, File.ReadAllLines("/tmp/soltera-lynk.log").Skip(since))
-    End Function
-
     ' Starts the program and waits until the first PMS run has logged the given line.
     Private Shared Function RunFirstCheck(lastLine As String) As Start_Form
         Dim main As Start_Form = StartProgram()

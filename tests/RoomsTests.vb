@@ -53,9 +53,9 @@ Public Class RoomsTests
         If Stage() = "" Then
             Register()
             WriteRoomList()
-            Dim since As Integer = File.ReadAllLines("/tmp/soltera-lynk.log").Length
+            Dim since As Integer = LynkRequests()
             RunChild("run")
-            Dim requests As String = String.Join(vbLf, File.ReadAllLines("/tmp/soltera-lynk.log").Skip(since))
+            Dim requests As String = NewLynkRequests(since)
             Assert.Contains("language=ITA poweron=True", requests)
             Assert.Contains("body=command=tvon&roomlist=102 -> 0", requests)
             Return
@@ -85,9 +85,9 @@ Public Class RoomsTests
         If Stage() = "" Then
             Register()
             WriteRoomList()
-            Dim since As Integer = File.ReadAllLines("/tmp/soltera-lynk.log").Length
+            Dim since As Integer = LynkRequests()
             RunChild("run")
-            Assert.Contains("body=command=unmute&roomlist=101&value=45 -> 0", String.Join(vbLf, File.ReadAllLines("/tmp/soltera-lynk.log").Skip(since)))
+            Assert.Contains("body=command=unmute&roomlist=101&value=45 -> 0", NewLynkRequests(since))
             Return
         End If
         Dim main As Start_Form = StartProgram()
@@ -120,9 +120,9 @@ Public Class RoomsTests
             Register()
             WriteSettings(system:="Lynk Reach 4 RF")
             WriteRoomList()
-            Dim since As Integer = File.ReadAllLines("/tmp/soltera-lynk.log").Length
+            Dim since As Integer = LynkRequests()
             RunChild("run")
-            Assert.DoesNotContain("room=103", String.Join(vbLf, File.ReadAllLines("/tmp/soltera-lynk.log").Skip(since)))
+            Assert.DoesNotContain("room=103", NewLynkRequests(since))
             Return
         End If
         Dim main As Start_Form = StartProgram()
