@@ -562,6 +562,7 @@ Partial Class Config_PMS
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Padding = New System.Windows.Forms.Padding(1, 0, 12, 0)
         Me.StatusStrip1.Size = New System.Drawing.Size(1000, 22)
+        Me.StatusStrip1.AutoSize = False
         Me.StatusStrip1.TabIndex = 130
         Me.StatusStrip1.Text = "StatusStrip1"
         '

@@ -247,6 +247,7 @@ Partial Class Main_Config
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Padding = New System.Windows.Forms.Padding(1, 0, 12, 0)
         Me.StatusStrip1.Size = New System.Drawing.Size(464, 22)
+        Me.StatusStrip1.AutoSize = False
         Me.StatusStrip1.TabIndex = 136
         Me.StatusStrip1.Text = "StatusStrip1"
         '
