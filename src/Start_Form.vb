@@ -161,11 +161,13 @@ Public Class Start_Form
         Loop
         FileClose(1)
         Dim fileWriter As System.IO.StreamWriter
-        fileWriter = New System.IO.StreamWriter(Pms_File_path)
-        ' The last line read becomes the marker for the next run. It is written before
-        ' out_file.txt is built.
-        fileWriter.WriteLine(riga2)
-        fileWriter.Close()
+        ' The last non-empty line read becomes the marker for the next run; an export without one
+        ' keeps the old marker. It is written before out_file.txt is built.
+        If iCounter2 > 0 Then
+            fileWriter = New System.IO.StreamWriter(Pms_File_path)
+            fileWriter.WriteLine(myString(iCounter2 - 1))
+            fileWriter.Close()
+        End If
         Dim Reverse_File() As String = New String(1) {}
         Dim Contatore_Reverse As Integer = 0
         For X = myString.Length - 1 To 0 Step -1
@@ -179,9 +181,10 @@ Public Class Start_Form
         Pms_File_Alternativo = Program_Path & "\out_file.txt"
         Dim Fill_result As StreamWriter = New StreamWriter(Pms_File_Alternativo)
         ' Lines are walked newest first, and copying stops at the first line containing the
-        ' marker, which is itself left out. So out_file.txt holds only the new lines, in reverse
-        ' order, and records are sent newest first. Example: lines A, B, C, D with marker B give D
-        ' then C.
+        ' marker, which is itself left out. Each line goes in front of those after it, so
+        ' out_file.txt holds only the new lines, in file order, and records are sent as the PMS
+        ' wrote them. Example: lines A, B, C, D with marker B give C then D.
+        Dim Righe_Nuove As String = ""
         For J = 0 To Reverse_File.Length - 1
             If Reverse_File(J) Is Nothing Then
                 Continue For
@@ -189,8 +192,9 @@ Public Class Start_Form
             If Reverse_File(J).Contains(text_search) Then
                 Exit For
             End If
-            Fill_result.WriteLine(Reverse_File(J))
+            Righe_Nuove = Reverse_File(J) & vbCrLf & Righe_Nuove
         Next
+        Fill_result.Write(Righe_Nuove)
         Fill_result.Close()
     End Sub
 
@@ -222,28 +226,37 @@ Public Class Start_Form
                 Server_Connectted()
                 Dim File_Test As String = Pms_File
                 If File.Exists(Pms_File) Then
-                    ' With deletion on, the whole export file is read and then deleted. With it
-                    ' off, only the lines added since the marker are read, from out_file.txt.
-                    If Pms_File_Delete = False Then
-                        Crea_File_Alternativo()
-                        File_Test = Pms_File_Alternativo
-                    End If
                     Dim myString() As String = New String(1) {}
-                    FileOpen(1, File_Test, OpenMode.Input)
-                    Dim iCounter As Short = 0
-                    Dim riga As String
-                    ' Empty lines are kept here. After each ReDim the array ends with one unset
-                    ' slot, which is why the loops stop at Count - 2.
-                    Do While Not EOF(1)
-                        riga = LineInput(1)
-                        myString(iCounter) = riga
-                        iCounter = iCounter + 1
-                        ReDim Preserve myString(iCounter)
-                    Loop
-                    FileClose(1)
-                    If Pms_File_Delete = True Then
-                        My.Computer.FileSystem.DeleteFile(File_Test)
-                    End If
+                    Try
+                        ' With deletion on, the whole export file is read and then deleted. With it
+                        ' off, only the lines added since the marker are read, from out_file.txt.
+                        If Pms_File_Delete = False Then
+                            Crea_File_Alternativo()
+                            File_Test = Pms_File_Alternativo
+                        End If
+                        FileOpen(1, File_Test, OpenMode.Input)
+                        Dim iCounter As Short = 0
+                        Dim riga As String
+                        ' Empty lines are kept here. After each ReDim the array ends with one unset
+                        ' slot, which is why the loops stop at Count - 2.
+                        Do While Not EOF(1)
+                            riga = LineInput(1)
+                            myString(iCounter) = riga
+                            iCounter = iCounter + 1
+                            ReDim Preserve myString(iCounter)
+                        Loop
+                        FileClose(1)
+                        If Pms_File_Delete = True Then
+                            My.Computer.FileSystem.DeleteFile(File_Test)
+                        End If
+                    Catch ex As Exception
+                        ' A locked or unreadable export file is logged and read again at the next
+                        ' run; nothing of it is sent now.
+                        FileClose(1)
+                        ChangeControlText(TxT_log, Now & " Error: " & Err.Description)
+                        Me.Invoke(_invokeMePMS)
+                        Exit Sub
+                    End Try
                     ' Each setting splits into fields: (0) "True" to enable, (1) text a line must
                     ' contain to be this record, (2) field separator, then positions. For
                     ' check-in, (3) goes to the roomnumber header, (4) is the guest text, (5)/(6)
@@ -256,8 +269,8 @@ Public Class Start_Form
                     If Tipo_Separatore = True Then
                         For J = 0 To myString.Count - 2
                             ' A bad position, a short line or a non-Boolean flag throws, and the
-                            ' empty Catch skips the rest of that line, including the other record
-                            ' types. One line may match more than one type.
+                            ' Catch logs it and skips the rest of that line, including the other
+                            ' record types. One line may match more than one type.
                             Try
                                 If Check_in(0) = "True" Then
                                     If myString(J).Contains(Check_in(1)) Then
@@ -307,6 +320,7 @@ Public Class Start_Form
                                     End If
                                 End If
                             Catch ex As Exception
+                                ChangeControlText(TxT_log, Now & " Error: " & Err.Description)
                             End Try
                         Next
                     ElseIf Tipo_Separatore = False Then
@@ -366,6 +380,7 @@ Public Class Start_Form
                                     End If
                                 End If
                             Catch ex As Exception
+                                ChangeControlText(TxT_log, Now & " Error: " & Err.Description)
                             End Try
                         Next
                     End If
@@ -528,7 +543,7 @@ Public Class Start_Form
             RanNumResult = RanNum.Next(20000, 50000)
             Dim client As New WebClient
             Dim MyLing As String = Caricar_Linguaggio(Language_Sams)
-            client.Headers.Add("guestdetails", "{""1"":{""name"":""" + Guest_Name + ":" & RanNumResult & """,""company"":""""}}")
+            client.Headers.Add("guestdetails", "{""1"":{""name"":""" + Replace(Replace(Guest_Name, "\", "\\"), """", "\""") + ":" & RanNumResult & """,""company"":""""}}")
             client.Headers.Add("roomnumber", Room_Number)
             client.Headers.Add("language", MyLing)
             client.Headers.Add("poweron", Power_ON.ToString)

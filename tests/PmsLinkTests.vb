@@ -46,13 +46,13 @@ Public Class PmsLinkTests
         If Stage() = "" Then
             Register()
             WritePmsSettings(separated:=True, deleteExport:=False)
-            File.WriteAllLines(Path.Combine(Folder, "export.txt"), {"GI;105;Anna;Bianchi;ITA", "GO;105", "GI;107", "XM;106;Hi"})
+            File.WriteAllLines(Path.Combine(Folder, "export.txt"), {"GI;105;Anna;Bianchi;ITA", "GO;105", "GI;107", "XM;106;Hi", ""})
             File.WriteAllText(Path.Combine(Folder, "breackpoint.txt"), "GO;105" & vbCrLf)
             Dim since As Integer = LynkRequests()
             RunChild("run")
             Assert.True(File.Exists(Path.Combine(Folder, "export.txt")))
             Assert.Equal("XM;106;Hi", ReadFile("breackpoint.txt").Trim())
-            Assert.Equal({"XM;106;Hi", "GI;107"}, File.ReadAllLines(Path.Combine(Folder, "out_file.txt")))
+            Assert.Equal({"GI;107", "XM;106;Hi"}, File.ReadAllLines(Path.Combine(Folder, "out_file.txt")))
             Assert.DoesNotContain("room=105", NewLynkRequests(since))
             Assert.DoesNotContain("room=107", NewLynkRequests(since))
             Return
@@ -60,6 +60,27 @@ Public Class PmsLinkTests
         Dim log As String = RunFirstCheck("Send Message to Room:106").TxT_log.Text
         Assert.Contains("Send Message to Room:106 - Result from server: Room unoccupied", log)
         Assert.DoesNotContain("Check-IN", log)
+    End Sub
+
+    <Fact>
+    Public Sub Locked_export_is_logged_and_read_at_the_next_run()
+        If Stage() = "" Then
+            Register()
+            WritePmsSettings()
+            File.WriteAllLines(Path.Combine(Folder, "export.txt"), {"GO;103"})
+            RunChild("run")
+            Assert.False(File.Exists(Path.Combine(Folder, "export.txt")))
+            Return
+        End If
+        Dim main As Start_Form
+        Using pms As New FileStream(Path.Combine(Folder, "export.txt"), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            main = RunFirstCheck("Error: ")
+            Pump(500)
+            Assert.True(main.Timer_PMS.Enabled)
+        End Using
+        Raise(main, "Timer_PMS_Tick")
+        Pump(20000, Function() main.TxT_log.Text.Contains("Send Check-OUT soft Room:103"))
+        Assert.Contains("Send Check-OUT soft Room:103", main.TxT_log.Text)
     End Sub
 
     <Fact>
