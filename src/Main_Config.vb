@@ -156,9 +156,10 @@ Public Class Main_Config
     End Sub
 
     Private Sub Carica_Dati_Conf()
+        Dim r As XmlReader = Nothing
         Try
             Dim Fnome As String = Program_Path & "\option2.xml"
-            Dim r As XmlReader = New XmlTextReader(Fnome)
+            r = New XmlTextReader(Fnome)
             Dim output As String
             ' ReadInnerXml moves the reader past the element it reads, so the next Read goes on to
             ' the following element.
@@ -187,8 +188,8 @@ Public Class Main_Config
 
                         If r.Name = "Check_PMS_Time" Then
                             ' A value that is not a number, or lies outside the 40 to 999 range of
-                            ' Time_PMS, throws. The empty Catch then stops loading, so later
-                            ' elements such as Log_File keep their designer defaults. The same
+                            ' Time_PMS, throws. The Catch then stops loading and closes the file, so
+                            ' later elements such as Log_File keep their designer defaults. The same
                             ' happens when the file is missing.
                             Time_PMS.Value = CInt(r.ReadInnerXml.ToString)
                         End If
@@ -209,7 +210,7 @@ Public Class Main_Config
             End While
             r.Close()
         Catch ex As Exception
-
+            If r IsNot Nothing Then r.Close()
 
         End Try
 

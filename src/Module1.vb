@@ -83,9 +83,10 @@ Module Module1
 
 
     Sub Carica_Dati_Conf()
+        Dim reader As XmlReader = Nothing
         Try
             Dim XFile_XML As String = Program_Path & "\option2.xml"
-            Dim reader As XmlReader = New XmlTextReader(XFile_XML)
+            reader = New XmlTextReader(XFile_XML)
             Dim tt As XmlNodeType
             While reader.Read
                 tt = reader.NodeType
@@ -120,6 +121,8 @@ Module Module1
             End While
             reader.Close()
         Catch ex As Exception
+            ' A malformed value stops loading, and the file is released all the same.
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -321,6 +324,8 @@ Module Module1
         Try
             spedisci.Send(messaggi)
         Catch ex As Exception
+            ' The caller learns that the mail was not sent.
+            Throw
         End Try
     End Sub
     Public Function Carica_Dati_Licenza() As Integer
@@ -465,7 +470,6 @@ Module Module1
                     Connessione_Internet = True
                     Exit For
                 End If
-                Conta_Ping += 1
             Next
         Catch ex As Exception
             Return False
@@ -501,12 +505,19 @@ Module Module1
                 End Using
                 response.Close()
             End Using
+            ' Each file number is closed even when LineInput fails on an empty file.
             FileOpen(1, Program_Path & "\WebUpdate\test.tb", OpenMode.Input)
-            V_Web = LineInput(1)
-            FileClose(1)
+            Try
+                V_Web = LineInput(1)
+            Finally
+                FileClose(1)
+            End Try
             FileOpen(2, Program_Path & "\WebUpdate\update.tb", OpenMode.Input)
-            Versione_Software = LineInput(2)
-            FileClose(2)
+            Try
+                Versione_Software = LineInput(2)
+            Finally
+                FileClose(2)
+            End Try
         Catch ex As Exception
             update_version = False
             Return update_version

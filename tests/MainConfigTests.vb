@@ -7,6 +7,10 @@ Public Class MainConfigTests
                 Assert.Contains("MsgBox: Config data saved. Restart program", RunChild("save"))
                 Assert.Contains("<Lynk_Server>127.0.0.1</Lynk_Server>", ReadFile("option2.xml"))
                 RunChild("load")
+                ' A PMS time that is no number stops loading, and the file can still be saved over.
+                File.WriteAllText(Path.Combine(Folder, "option2.xml"), ReadFile("option2.xml").Replace(">45<", ">abc<"))
+                Assert.Contains("MsgBox: Config data saved. Restart program", RunChild("resave"))
+                Assert.Contains("<Check_PMS_Time>60</Check_PMS_Time>", ReadFile("option2.xml"))
             Case "save"
                 StartProgram()
                 Dim config As Main_Config = SolteRa.My.MyProject.Forms.Main_Config
@@ -33,6 +37,12 @@ Public Class MainConfigTests
                 Assert.Equal(45D, config.Time_PMS.Value)
                 Assert.True(config.CheckBox1.Checked)
                 Assert.Equal("Main Configuration", config.Text)
+            Case "resave"
+                Click(StartProgram().ToolStripButton5)
+                Answer("OK")
+                Click(SolteRa.My.MyProject.Forms.Main_Config.Btn_Salva)
+                Pump(5000)
+                Console.WriteLine("not ended")
         End Select
     End Sub
 
