@@ -397,51 +397,56 @@ Public Class Config_PMS
             DB_OLE.Open()
         End If
         Dim Reader_Temp As OleDb.OleDbDataReader = DB_Command.ExecuteReader
-        While Reader_Temp.Read
-            If Reader_Temp.GetValue(0) = 1 Then             'OPERAZIONE è UGUALE AD 1 ALLORA CARICO I DATI PMS IN
-                Separatore_testo.Text = Reader_Temp.GetString(1)
-                TxT_PreString.Text = Reader_Temp.GetString(2)
-                Pos_Rooms.Value = Reader_Temp.GetValue(3)
-                Pos_Nome.Value = Reader_Temp.GetValue(4)
-                ' A surname position of 0 means the field is off. The value is still copied, so
-                ' the spinner shows 0.
-                If Reader_Temp.GetValue(5) = 0 Then
-                    Chk_Cognome.Checked = False
-                Else
-                    Chk_Cognome.Checked = True
-                End If
-                Position_Cognome.Value = Reader_Temp.GetValue(5)
-                ' A language position of 0 means the field is off, in the same way as the surname.
-                If Reader_Temp.GetValue(6) = 0 Then
-                    Chk_Lingua.Checked = False
-                Else
-                    Chk_Lingua.Checked = True
-                End If
+        ' A row that does not fit the form throws out of here, and the reader and connection are
+        ' closed all the same.
+        Try
+            While Reader_Temp.Read
+                If Reader_Temp.GetValue(0) = 1 Then             'OPERAZIONE è UGUALE AD 1 ALLORA CARICO I DATI PMS IN
+                    Separatore_testo.Text = Reader_Temp.GetString(1)
+                    TxT_PreString.Text = Reader_Temp.GetString(2)
+                    Pos_Rooms.Value = Reader_Temp.GetValue(3)
+                    Pos_Nome.Value = Reader_Temp.GetValue(4)
+                    ' A surname position of 0 means the field is off. The value is still copied, so
+                    ' the spinner shows 0.
+                    If Reader_Temp.GetValue(5) = 0 Then
+                        Chk_Cognome.Checked = False
+                    Else
+                        Chk_Cognome.Checked = True
+                    End If
+                    Position_Cognome.Value = Reader_Temp.GetValue(5)
+                    ' A language position of 0 means the field is off, in the same way as the surname.
+                    If Reader_Temp.GetValue(6) = 0 Then
+                        Chk_Lingua.Checked = False
+                    Else
+                        Chk_Lingua.Checked = True
+                    End If
 
-                Position_Lingua.Value = Reader_Temp.GetValue(6)
-            ElseIf Reader_Temp.GetValue(0) = 2 Then         'OPERAZIONE E' UGUALE A 2 CARICO I DATI PMS OUT
-                TxT_Separatore_CkOut.Text = Reader_Temp.GetString(1)
-                TxT_PreString_Cout.Text = Reader_Temp.GetString(2)
-                Position_ChOut.Value = Reader_Temp.GetValue(3)
-            ElseIf Reader_Temp.GetValue(0) = 4 Then         'OPERAZIONE E' UGUALE A 4 CARICO I DATI PMS SEND MESSAGE
-                TxT_Separator_Msg.Text = Reader_Temp.GetString(1) 'SEPARATORE SEND MESSAGE
-                TxT_Pre_Str_Msg.Text = Reader_Temp.GetString(2) 'PRESTRINGA SEND MESSAGE
-                ' Message rows take their positions from columns 7 and 8, not from column 3 as
-                ' check-in and check-out do.
-                Pos_Msg.Value = Reader_Temp.GetValue(7) 'COLONNA DEL NUMERO CAMERA DI DESTIAZIONE
-                Pos_Text_MSG.Value = Reader_Temp.GetValue(8) 'COLONNA DEL MESSAGGIO
-            End If
-            ' Rows with an operation code other than 1, 2 or 4 change only the separator type.
-            If Reader_Temp.GetValue(9) = 0 Then
-                Radio_Type_Separator1.Checked = False
-                Radio_Type_Separator2.Checked = True
-            Else
-                Radio_Type_Separator1.Checked = True
-                Radio_Type_Separator2.Checked = False
-            End If
-        End While
-        Reader_Temp.Close()
-        DB_OLE.Close()
+                    Position_Lingua.Value = Reader_Temp.GetValue(6)
+                ElseIf Reader_Temp.GetValue(0) = 2 Then         'OPERAZIONE E' UGUALE A 2 CARICO I DATI PMS OUT
+                    TxT_Separatore_CkOut.Text = Reader_Temp.GetString(1)
+                    TxT_PreString_Cout.Text = Reader_Temp.GetString(2)
+                    Position_ChOut.Value = Reader_Temp.GetValue(3)
+                ElseIf Reader_Temp.GetValue(0) = 4 Then         'OPERAZIONE E' UGUALE A 4 CARICO I DATI PMS SEND MESSAGE
+                    TxT_Separator_Msg.Text = Reader_Temp.GetString(1) 'SEPARATORE SEND MESSAGE
+                    TxT_Pre_Str_Msg.Text = Reader_Temp.GetString(2) 'PRESTRINGA SEND MESSAGE
+                    ' Message rows take their positions from columns 7 and 8, not from column 3 as
+                    ' check-in and check-out do.
+                    Pos_Msg.Value = Reader_Temp.GetValue(7) 'COLONNA DEL NUMERO CAMERA DI DESTIAZIONE
+                    Pos_Text_MSG.Value = Reader_Temp.GetValue(8) 'COLONNA DEL MESSAGGIO
+                End If
+                ' Rows with an operation code other than 1, 2 or 4 change only the separator type.
+                If Reader_Temp.GetValue(9) = 0 Then
+                    Radio_Type_Separator1.Checked = False
+                    Radio_Type_Separator2.Checked = True
+                Else
+                    Radio_Type_Separator1.Checked = True
+                    Radio_Type_Separator2.Checked = False
+                End If
+            End While
+        Finally
+            Reader_Temp.Close()
+            DB_OLE.Close()
+        End Try
         ' Each control assignment above has already refreshed the preview. This final call shows
         ' the complete result.
         Anteprima_Check()
@@ -462,8 +467,9 @@ Public Class Config_PMS
             End If
             Exit Sub
         End If
+        ' The separator boxes are required only in separated mode; fixed-length mode hides them.
         If Chk_IN.Checked = True Then
-            If TxT_PreString.Text = "" Or Separatore_testo.Text = "" Then
+            If TxT_PreString.Text = "" Or (Radio_Type_Separator1.Checked And Separatore_testo.Text = "") Then
                 If LANGUAGE_APP = "English" Then
                     Label_Error.Text = ("No data into Check-IN form")
                 Else
@@ -473,7 +479,7 @@ Public Class Config_PMS
             End If
         End If
         If Chk_Out.Checked = True Then
-            If TxT_PreString_Cout.Text = "" Or TxT_Separatore_CkOut.Text = "" Then
+            If TxT_PreString_Cout.Text = "" Or (Radio_Type_Separator1.Checked And TxT_Separatore_CkOut.Text = "") Then
                 If LANGUAGE_APP = "English" Then
                     Label_Error.Text = ("No data into Check-OK form")
                 Else
@@ -483,7 +489,7 @@ Public Class Config_PMS
             End If
         End If
         If Chk_MSG.Checked = True Then
-            If TxT_Pre_Str_Msg.Text = "" Or TxT_Separator_Msg.Text = "" Then
+            If TxT_Pre_Str_Msg.Text = "" Or (Radio_Type_Separator1.Checked And TxT_Separator_Msg.Text = "") Then
                 If LANGUAGE_APP = "English" Then
                     Label_Error.Text = ("No data into Message form")
                 Else

@@ -53,6 +53,7 @@ Public Class ConfigPmsTests
             Reset()
             WriteSettings()
             RunChild("run")
+            Assert.Contains("<Separator_TYPE>False</Separator_TYPE>", ReadFile("option_pms.xml"))
             Return
         End If
         Dim config As Config_PMS = OpenConfig(StartProgram(), "Generic fixed length")
@@ -60,6 +61,13 @@ Public Class ConfigPmsTests
         Assert.False(config.Separatore_testo.Visible)
         Dim preview As String() = config.Label_Anteprima.Text.Split({vbCrLf}, StringSplitOptions.None).Select(Function(l) l.TrimEnd()).ToArray()
         Assert.Equal({"GI101 Mario          Rossi          ENG", "GO101", "XM101 Text Message"}, preview)
+        ' The hidden separator boxes, left empty, do not stop the save.
+        config.Separatore_testo.Text = ""
+        config.TxT_Separatore_CkOut.Text = ""
+        config.TxT_Separator_Msg.Text = ""
+        config.TxT_File_Scambio.Text = Path.Combine(Folder, "export.txt")
+        Click(config.Button1)
+        Assert.Equal("", config.Label_Error.Text)
     End Sub
 
     <Fact>
