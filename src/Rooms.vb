@@ -161,6 +161,10 @@ Public Class Rooms
     End Sub
 
     Private Sub Disegna_LRRF()
+        ' The old room buttons are disposed, not only removed, so their window handles are freed.
+        For Each Vecchio As Control In Pannello.Controls.Cast(Of Control)().ToArray()
+            Vecchio.Dispose()
+        Next
         Pannello.Controls.Clear()
         For i As Integer = 0 To Datatable_Rooms2.Rows.Count - 1
             Dim Stringa_Room As String = Datatable_Rooms2.Rows(i)(0)
@@ -191,6 +195,10 @@ Public Class Rooms
         Next i
     End Sub
     Private Sub Disegna_LRRF_ip()
+        ' The old room buttons are disposed, not only removed, so their window handles are freed.
+        For Each Vecchio As Control In Pannello.Controls.Cast(Of Control)().ToArray()
+            Vecchio.Dispose()
+        Next
         Pannello.Controls.Clear()
         For i As Integer = 0 To Datatable_Rooms2.Rows.Count - 1
             Dim Stringa_Room As String = Datatable_Rooms2.Rows(i)(0)
@@ -443,7 +451,7 @@ Public Class Rooms
             ' The guest name is sent as name:number, with the number from 20000 to 49999 because
             ' the upper bound of Next is exclusive. For example, "Rossi" becomes "Rossi:31452".
             ' The company is always empty.
-            client.Headers.Add("guestdetails", "{""1"":{""name"":""" & Guest_Name & ":" & value & """,""company"":""""}}")
+            client.Headers.Add("guestdetails", "{""1"":{""name"":""" & Replace(Replace(Guest_Name, "\", "\\"), """", "\""") & ":" & value & """,""company"":""""}}")
             client.Headers.Add("roomnumber", Room_Number)
             client.Headers.Add("language", codice_lingua)
             client.Headers.Add("poweron", Power_ON.ToString)
