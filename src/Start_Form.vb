@@ -200,7 +200,7 @@ Public Class Start_Form
 
     ''' <summary>
     ''' Runs on a worker thread. Timer_PMS stays off from Eseguo_Tread_Check_PMS until the Invoke at
-    ''' the end, so two runs never overlap.
+    ''' the end (or after a failed read of the export file), so two runs never overlap.
     ''' </summary>
     Private Sub Check_PMS()
         Dim Result_Check As Integer
