@@ -604,8 +604,8 @@ Public Class Start_Form
         End If
     End Sub
     Private Sub Btn_Buy_License_Click(sender As Object, e As EventArgs) Handles Btn_Buy_License.Click
-        Licenza_Scadut.MdiParent = Me
-        Licenza_Scadut.Show()
+        Licenza_Scaduta.MdiParent = Me
+        Licenza_Scaduta.Show()
     End Sub
     Private Sub Picture_Connesso_Click(sender As Object, e As EventArgs) Handles Picture_Connesso.Click
     End Sub
@@ -627,8 +627,8 @@ Public Class Start_Form
 
     Private Sub Rooms_ON_Click(sender As Object, e As EventArgs) Handles Rooms_ON.Click
         If Me.Label_d.Text < 1 Then
-            Licenza_Scadut.MdiParent = Me
-            Licenza_Scadut.Show()
+            Licenza_Scaduta.MdiParent = Me
+            Licenza_Scaduta.Show()
         Else
             Rooms.MdiParent = Me
             Rooms.Show()

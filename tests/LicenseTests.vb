@@ -107,12 +107,12 @@ Public Class LicenseTests
         Assert.Equal("License Expired", main.Label_Error.Text)
         Assert.True(main.Btn_Buy_License.Available, "buy button")
         Click(main.Btn_Buy_License)
-        Dim expired As Licenza_Scadut = SolteRa.My.MyProject.Forms.Licenza_Scadut
+        Dim expired As Licenza_Scaduta = SolteRa.My.MyProject.Forms.Licenza_Scaduta
         Assert.True(expired.Visible, "expired window")
         Assert.Contains(SolteRa.Module1.XSerial_Solvivex, expired.TextBox1.Text)
         expired.Close()
         Click(main.Rooms_ON)
-        Assert.True(SolteRa.My.MyProject.Forms.Licenza_Scadut.Visible)
+        Assert.True(SolteRa.My.MyProject.Forms.Licenza_Scaduta.Visible)
         Assert.False(SolteRa.My.MyProject.Forms.Rooms.Visible)
     End Sub
 

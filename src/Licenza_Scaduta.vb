@@ -1,6 +1,6 @@
-Public Class Licenza_Scadut
+Public Class Licenza_Scaduta
 
-    Private Sub Licenza_Scadut_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Licenza_Scaduta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Any value other than "English" falls through to the Italian text, so Italian is the
         ' default.
