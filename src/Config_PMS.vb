@@ -544,7 +544,7 @@ Public Class Config_PMS
         Me.Close()
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles Picture_Lang.Click
+    Private Sub Picture_Lang_Click(sender As Object, e As EventArgs) Handles Picture_Lang.Click
         ' Help_Languages opens as an MDI child of Start_Form.
         Help_Languages.MdiParent = Start_Form
         Help_Languages.Show()

@@ -14,7 +14,7 @@ Public Class Help_Languages
         End If
 
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Help_Languages_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Carica_Da_Xml()
         Form_Language()
 

@@ -64,7 +64,7 @@ Public Class Main_Config
 
 
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Btn_Salva.Click
+    Private Sub Btn_Salva_Click(sender As Object, e As EventArgs) Handles Btn_Salva.Click
 
         If TxT_Config_Server.Text = "" Then
             Label_Error.Text = "Please set Server IP Address"
@@ -224,7 +224,7 @@ Public Class Main_Config
 
     End Sub
 
-    Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles Service_OFF.Click
+    Private Sub Service_OFF_Click(sender As Object, e As EventArgs) Handles Service_OFF.Click
         Dim response As Integer
         Dim Message As String = "Do you want install Soltera on windows services?"
         ' Style 4 shows Yes and No buttons.

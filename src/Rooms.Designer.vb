@@ -36,7 +36,7 @@ Partial Class Rooms
         Me.Button14 = New System.Windows.Forms.Button()
         Me.Button10 = New System.Windows.Forms.Button()
         Me.Button9 = New System.Windows.Forms.Button()
-        Me.Btn_Check_Out = New System.Windows.Forms.Button()
+        Me.Btn_Check_In = New System.Windows.Forms.Button()
         Me.Button5 = New System.Windows.Forms.Button()
         Me.Button4 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
@@ -67,7 +67,7 @@ Partial Class Rooms
         Me.GroupBox2.Controls.Add(Me.Group_Volume)
         Me.GroupBox2.Controls.Add(Me.Button10)
         Me.GroupBox2.Controls.Add(Me.Button9)
-        Me.GroupBox2.Controls.Add(Me.Btn_Check_Out)
+        Me.GroupBox2.Controls.Add(Me.Btn_Check_In)
         Me.GroupBox2.Controls.Add(Me.Button5)
         Me.GroupBox2.Controls.Add(Me.Button4)
         Me.GroupBox2.Controls.Add(Me.Button2)
@@ -212,16 +212,16 @@ Partial Class Rooms
         Me.Button9.Text = "Power-ON "
         Me.Button9.UseVisualStyleBackColor = True
         '
-        'Btn_Check_Out
+        'Btn_Check_In
         '
-        Me.Btn_Check_Out.Enabled = False
-        Me.Btn_Check_Out.Location = New System.Drawing.Point(368, 356)
-        Me.Btn_Check_Out.Margin = New System.Windows.Forms.Padding(4)
-        Me.Btn_Check_Out.Name = "Btn_Check_Out"
-        Me.Btn_Check_Out.Size = New System.Drawing.Size(112, 28)
-        Me.Btn_Check_Out.TabIndex = 99
-        Me.Btn_Check_Out.Text = "Check-IN"
-        Me.Btn_Check_Out.UseVisualStyleBackColor = True
+        Me.Btn_Check_In.Enabled = False
+        Me.Btn_Check_In.Location = New System.Drawing.Point(368, 356)
+        Me.Btn_Check_In.Margin = New System.Windows.Forms.Padding(4)
+        Me.Btn_Check_In.Name = "Btn_Check_In"
+        Me.Btn_Check_In.Size = New System.Drawing.Size(112, 28)
+        Me.Btn_Check_In.TabIndex = 99
+        Me.Btn_Check_In.Text = "Check-IN"
+        Me.Btn_Check_In.UseVisualStyleBackColor = True
         '
         'Button5
         '
@@ -418,7 +418,7 @@ Partial Class Rooms
     Friend WithEvents Button14 As Button
     Friend WithEvents Button10 As Button
     Friend WithEvents Button9 As Button
-    Friend WithEvents Btn_Check_Out As Button
+    Friend WithEvents Btn_Check_In As Button
     Friend WithEvents Button5 As Button
     Friend WithEvents Button4 As Button
     Friend WithEvents Button2 As Button

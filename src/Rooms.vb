@@ -149,11 +149,11 @@ Public Class Rooms
         Button2.Enabled = True
         Button4.Enabled = True
         Button5.Enabled = True
-        Btn_Check_Out.Enabled = True
+        Btn_Check_In.Enabled = True
         Button9.Enabled = True
         Button10.Enabled = True
         Button3.Enabled = True
-        Btn_Check_Out.Enabled = True
+        Btn_Check_In.Enabled = True
         ' Each room button's Name holds the room text set in Disegna_LRRF/Disegna_LRRF_ip, so
         ' Label_Room becomes the room number that every later command sends.
         Label_Room.Text = sender.name.ToString
@@ -289,7 +289,7 @@ Public Class Rooms
     ''' Check-IN opens the guest group with an empty name and the language reset to
     ''' Default_language.
     ''' </summary>
-    Private Sub Btn_Check_State_Click(sender As Object, e As EventArgs) Handles Btn_Check_Out.Click
+    Private Sub Btn_Check_In_Click(sender As Object, e As EventArgs) Handles Btn_Check_In.Click
         Group_Guest_Name.Enabled = True
         Cbo_Language.Text = Default_language
         TxT_Guest_Name.Text = ""
@@ -419,7 +419,7 @@ Public Class Rooms
         Button9.Enabled = False
         Button4.Enabled = False
         Button3.Enabled = False
-        Btn_Check_Out.Enabled = False
+        Btn_Check_In.Enabled = False
     End Sub
 
     Private Sub Send_Check_OUT_Easy(Room_Number As String, Port_HTTP As String, logging As Boolean)

@@ -613,7 +613,7 @@ Public Class Start_Form
         Main_Config.MdiParent = Me
         Main_Config.Show()
     End Sub
-    Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles Rooms_OFF.Click
+    Private Sub Rooms_OFF_Click(sender As Object, e As EventArgs) Handles Rooms_OFF.Click
         Elenco_Rooms.MdiParent = Me
         Elenco_Rooms.Show()
     End Sub

@@ -67,7 +67,7 @@ Public Class RoomsTests
         Click(window.Button6)
         Assert.Equal({"102"}, window.Pannello.Controls.Cast(Of Control).Select(Function(b) b.Text))
         SelectRoom(window, "102")
-        Click(window.Btn_Check_Out)
+        Click(window.Btn_Check_In)
         Assert.True(window.Group_Guest_Name.Enabled)
         window.TxT_Guest_Name.Text = "Luca"
         window.Cbo_Language.Text = "ITA"
@@ -137,7 +137,7 @@ Public Class RoomsTests
         Click(window.Button1)
         Assert.Equal(3, window.Pannello.Controls.Count)
         SelectRoom(window, "103")
-        Click(window.Btn_Check_Out)
+        Click(window.Btn_Check_In)
         Click(window.Button12)
         Assert.True(window.Group_Guest_Name.Enabled)
         Answer("No")
