@@ -278,12 +278,12 @@ Public Class Start_Form
                                         ' Positions in the separated layout are 1-based. Example:
                                         ' position 3 takes myString_Elaborata(2).
                                         Dim posizione As Integer = Check_in(4)
-                                        Dim Roomlist As String = myString_Elaborata(posizione - 1)
+                                        Dim Guest_Name As String = myString_Elaborata(posizione - 1)
                                         posizione = Check_in(3)
-                                        Dim Stay_ID As String = myString_Elaborata(posizione - 1)
+                                        Dim Room_Number As String = myString_Elaborata(posizione - 1)
                                         If Check_in(5) = "True" Then
                                             posizione = Check_in(6)
-                                            Roomlist = Roomlist + " " + myString_Elaborata(posizione - 1)
+                                            Guest_Name = Guest_Name + " " + myString_Elaborata(posizione - 1)
                                         End If
                                         Dim Language_Sams As String = "False"
                                         ' The flag is compared as a Boolean, so text other than
@@ -296,17 +296,17 @@ Public Class Start_Form
                                         ' off, so only the check-in result is logged. Each
                                         ' check-in line holds this thread for 6 s plus the waits
                                         ' inside both calls.
-                                        Send_Check_OUT_Easy(Stay_ID, Porta_Server, False)
+                                        Send_Check_OUT_Easy(Room_Number, Porta_Server, False)
                                         Threading.Thread.Sleep(6000)
-                                        Send_Check_IN(Stay_ID, Roomlist, Language_Sams, False, Porta_Server)
+                                        Send_Check_IN(Room_Number, Guest_Name, Language_Sams, False, Porta_Server)
                                     End If
                                 End If
                                 If Check_out(0) = "True" Then
                                     If myString(J).Contains(Check_out(1)) Then
                                         Dim myString_Elaborata As String() = Split(myString(J), Check_out(2))
                                         Dim posizione As Integer = Check_out(3)
-                                        Dim Stay_ID As String = myString_Elaborata(posizione - 1)
-                                        Send_Check_OUT_Easy(Stay_ID, Porta_Server, True)
+                                        Dim Room_Number As String = myString_Elaborata(posizione - 1)
+                                        Send_Check_OUT_Easy(Room_Number, Porta_Server, True)
                                     End If
                                 End If
                                 If Messaggio_PMS(0) = "True" Then
@@ -333,10 +333,10 @@ Public Class Start_Form
                                         ' characters for the guest text, 4 for the room field and
                                         ' 3 for the language.
                                         Dim posizione As Integer = Check_in(4) + 1
-                                        Dim Roomlist As String = Mid(myString(J), posizione, 15)
+                                        Dim Guest_Name As String = Mid(myString(J), posizione, 15)
                                         posizione = Check_in(3) + 1
-                                        Dim Stay_ID As String = Mid(myString(J), posizione, 4)
-                                        Stay_ID = Replace(Stay_ID, " ", "")
+                                        Dim Room_Number As String = Mid(myString(J), posizione, 4)
+                                        Room_Number = Replace(Room_Number, " ", "")
                                         If Check_in(5) = "True" Then
                                             posizione = Check_in(6) + 1
                                             ' The "@" keeps the two values apart while the padding
@@ -344,26 +344,26 @@ Public Class Start_Form
                                             ' between them. Example: "AAA" and "BBB", each padded
                                             ' to 15, give "AAA BBB". Without a second value the
                                             ' padding is kept.
-                                            Roomlist = Roomlist + "@" + Mid(myString(J), posizione, 15)
-                                            Roomlist = Replace(Roomlist, " ", "")
-                                            Roomlist = Replace(Roomlist, "@", " ")
+                                            Guest_Name = Guest_Name + "@" + Mid(myString(J), posizione, 15)
+                                            Guest_Name = Replace(Guest_Name, " ", "")
+                                            Guest_Name = Replace(Guest_Name, "@", " ")
                                         End If
                                         Dim Language_Sams As String = "False"
                                         If Check_in(7) = True Then
                                             posizione = Check_in(8) + 1
                                             Language_Sams = Mid(myString(J), posizione, 3)
                                         End If
-                                        Send_Check_OUT_Easy(Stay_ID, Porta_Server, False)
+                                        Send_Check_OUT_Easy(Room_Number, Porta_Server, False)
                                         Threading.Thread.Sleep(6000)
-                                        Send_Check_IN(Stay_ID, Roomlist, Language_Sams, False, Porta_Server)
+                                        Send_Check_IN(Room_Number, Guest_Name, Language_Sams, False, Porta_Server)
                                     End If
                                 End If
                                 If Check_out(0) = "True" Then
                                     If myString(J).Contains(Check_out(1)) Then
                                         Dim posizione As Integer = Check_out(3) + 1
-                                        Dim Stay_ID As String = Mid(myString(J), posizione, 4)
-                                        Stay_ID = Replace(Stay_ID, " ", "")
-                                        Send_Check_OUT_Easy(Stay_ID, Porta_Server, True)
+                                        Dim Room_Number As String = Mid(myString(J), posizione, 4)
+                                        Room_Number = Replace(Room_Number, " ", "")
+                                        Send_Check_OUT_Easy(Room_Number, Porta_Server, True)
                                     End If
                                 End If
                                 If Messaggio_PMS(0) = "True" Then
