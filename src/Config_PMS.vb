@@ -214,7 +214,7 @@ Public Class Config_PMS
                 End If
 
 
-                Label_Anteprima.Text = (Messaggio_IN)
+                Label_Anteprima.Text = Messaggio_IN
                 Label_Anteprima.Visible = True
 
             Catch ex As Exception
@@ -471,7 +471,7 @@ Public Class Config_PMS
         If Chk_IN.Checked = True Then
             If TxT_PreString.Text = "" Or (Radio_Type_Separator1.Checked And Separatore_testo.Text = "") Then
                 If LANGUAGE_APP = "English" Then
-                    Label_Error.Text = ("No data into Check-IN form")
+                    Label_Error.Text = "No data into Check-IN form"
                 Else
                     Label_Error.Text = "Campi dati Check_IN da valorizzare"
                 End If
@@ -481,7 +481,7 @@ Public Class Config_PMS
         If Chk_Out.Checked = True Then
             If TxT_PreString_Cout.Text = "" Or (Radio_Type_Separator1.Checked And TxT_Separatore_CkOut.Text = "") Then
                 If LANGUAGE_APP = "English" Then
-                    Label_Error.Text = ("No data into Check-OK form")
+                    Label_Error.Text = "No data into Check-OK form"
                 Else
                     Label_Error.Text = "Campi dati Check_OUT da valorizzare"
                 End If
@@ -491,7 +491,7 @@ Public Class Config_PMS
         If Chk_MSG.Checked = True Then
             If TxT_Pre_Str_Msg.Text = "" Or (Radio_Type_Separator1.Checked And TxT_Separator_Msg.Text = "") Then
                 If LANGUAGE_APP = "English" Then
-                    Label_Error.Text = ("No data into Message form")
+                    Label_Error.Text = "No data into Message form"
                 Else
                     Label_Error.Text = "Campi dati Messaggio da valorizzare"
                 End If

@@ -43,7 +43,7 @@ Public Class Elenco_Rooms
         Dim NewRow As DataRow
         Dim Datatable_Camere As New DataTable
         Dim Bindsourse_Camere As New BindingSource
-        Dim Elenco_Colonne As DataColumn = New DataColumn("Rooms", Type.GetType("System.String"))
+        Dim Elenco_Colonne As DataColumn = New DataColumn("Rooms", GetType(String))
 
         Datatable_Camere.Columns.Add(Elenco_Colonne)
 

@@ -62,7 +62,7 @@ Public Class Help_Languages
 
             ' Rows cannot be added by the user, so RowCount has no blank new row and every row is
             ' saved.
-            For i = 0 To Grid_language.RowCount - 1 Step +1
+            For i = 0 To Grid_language.RowCount - 1
 
                 .WriteStartElement("Conf")
                 ' Writes the same pipe-joined format that loading splits, so the file reads back

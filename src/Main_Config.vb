@@ -227,8 +227,7 @@ Public Class Main_Config
     Private Sub Service_OFF_Click(sender As Object, e As EventArgs) Handles Service_OFF.Click
         Dim response As Integer
         Dim Message As String = "Do you want install Soltera on windows services?"
-        ' Style 4 shows Yes and No buttons.
-        response = MsgBox(Message, 4, "Main Config ")
+        response = MsgBox(Message, vbYesNo, "Main Config ")
         If response = vbYes Then
             Label_Service.Text = "Waiting....."
 
@@ -267,7 +266,7 @@ Public Class Main_Config
     ''' </summary>
     Private Function StatoServizio(nomeServizio As String)
         Dim risultato As String
-        risultato = 0
+        risultato = "0"
 
         For Each servizio As ServiceController In ServiceController.GetServices
 
@@ -302,7 +301,7 @@ Public Class Main_Config
     Private Sub Service_ON_Click(sender As Object, e As EventArgs) Handles Service_ON.Click
         Dim response As Integer
         Dim Message As String = "Do you want remove Soltera from windows services?"
-        response = MsgBox(Message, 4, "Main Config ")
+        response = MsgBox(Message, vbYesNo, "Main Config ")
         If response = vbYes Then
             Label_Service.Text = "Waiting....."
 

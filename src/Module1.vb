@@ -71,7 +71,6 @@ Module Module1
         xmlnode = Xmldoc.GetElementsByTagName("Conf")
         Dim i As Integer = 0
         For Each node As XmlElement In xmlnode
-            Nome_Completo = New String(2) {}
             Nome_Completo = Split(xmlnode.Item(i).InnerText, "|")
             If Nome_Completo(1) = Code_Lang Then
                 Return Nome_Completo(2)
@@ -461,7 +460,7 @@ Module Module1
     End Sub
 
     Function Verifica_Internet_Base() As Boolean
-        Dim Conta_Ping As Integer = 3
+        Dim Conta_Ping As Integer
         Dim Connessione_Internet As Boolean = False
         Try
             For Conta_Ping = 0 To 4
@@ -481,7 +480,6 @@ Module Module1
         Dim update_version As Boolean = False
         Dim V_Web As String
         Try
-            Dim Password_FTPSER = Decript_Passw("PB0CMfF1LmQC0yXhcAINng==")
             Dim request As Net.FtpWebRequest = DirectCast(Net.FtpWebRequest.Create("ftp://" & IP_Web_Update & "/update.tb"), Net.FtpWebRequest)
             request.Credentials = New Net.NetworkCredential("ftp_hi", Decript_Passw("PB0CMfF1LmQC0yXhcAINng=="))
             request.KeepAlive = False

@@ -25,11 +25,9 @@ Public Class Rooms
         Dim elemList As XmlNodeList = document.GetElementsByTagName("Conf")
         Dim i As Integer = 0
         For Each element As XmlElement In elemList
-            Dim val() As String
-            ReDim val(2)
-            ' Split replaces the array from the ReDim. Each Conf entry needs at least two "|"
-            ' fields, because only the second one is shown in the combo.
-            val = Split(elemList.Item(i).InnerText, "|")
+            ' Each Conf entry needs at least two "|" fields, because only the second one is shown
+            ' in the combo.
+            Dim val() As String = Split(elemList.Item(i).InnerText, "|")
             Cbo_Language.Items.Add(val(1))
             i = i + 1
         Next
@@ -60,16 +58,13 @@ Public Class Rooms
     Private Sub Make_datatable()
         ' Clear drops the rows but keeps the "Rooms" column added in Rooms_Load.
         Datatable_Rooms2.Clear()
-        Dim row As DataRow
         For i As Integer = 0 To Datatable_Rooms.Rows.Count - 1
             ' An empty search lists every room. Otherwise only a room equal to the text is kept;
             ' partial matches are not.
             If Search_Room2.Text = "" Then
-                row = Datatable_Rooms2.NewRow
                 Datatable_Rooms2.Rows.Add(Datatable_Rooms.Rows(i)(0))
             Else
                 If Datatable_Rooms.Rows(i)(0) = Search_Room2.Text Then
-                    row = Datatable_Rooms2.NewRow
                     Datatable_Rooms2.Rows.Add(Datatable_Rooms.Rows(i)(0))
                 End If
 
@@ -77,7 +72,7 @@ Public Class Rooms
         Next
     End Sub
     Private Sub Rooms_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim Colonna As DataColumn = New DataColumn("Rooms", Type.GetType("System.String"))
+        Dim Colonna As DataColumn = New DataColumn("Rooms", GetType(String))
         ' The column must exist before the first Make_datatable, because rows are added by value
         ' without naming a column.
         Datatable_Rooms2.Columns.Add(Colonna)
@@ -130,8 +125,8 @@ Public Class Rooms
         TxT_Guest_Name.Text = ""
         Txt_Msg_Send.Text = ""
         ' The default volume of 30 must lie within the track's 0–100 range.
-        Track_Volume.Value = "30"
-        TxT_Set_Vol.Text = 30
+        Track_Volume.Value = 30
+        TxT_Set_Vol.Text = "30"
         Group_Guest_Name.Enabled = False
         Group_Message.Enabled = False
         Group_Volume.Enabled = False
@@ -172,7 +167,7 @@ Public Class Rooms
             Pulsante.Parent = Pannello
             ' Bottoncino_Click reads this Name back as the room number, so it must stay equal to
             ' the room text.
-            Pulsante.Name = Stringa_Room.ToString
+            Pulsante.Name = Stringa_Room
             Pulsante.Size = New Size(110, 40)
             Pulsante.FlatStyle = FlatStyle.Flat
             Pulsante.ForeColor = Color.White
@@ -189,8 +184,7 @@ Public Class Rooms
             End If
             Pulsante.TextAlign = ContentAlignment.MiddleCenter
             Pulsante.Text = Stringa_Room
-            Dim FONT As New Font("Arial", len_button, FontStyle.Bold)
-            Pulsante.Font = FONT
+            Pulsante.Font = New Font("Arial", len_button, FontStyle.Bold)
             AddHandler Pulsante.Click, AddressOf Bottoncino_Click
         Next i
     End Sub
@@ -204,7 +198,7 @@ Public Class Rooms
             Dim Stringa_Room As String = Datatable_Rooms2.Rows(i)(0)
             Dim Pulsante As New Button
             Pulsante.Parent = Pannello
-            Pulsante.Name = Stringa_Room.ToString
+            Pulsante.Name = Stringa_Room
             Pulsante.Size = New Size(110, 40)
             Pulsante.FlatStyle = FlatStyle.Flat
             Pulsante.ForeColor = Color.White
@@ -219,8 +213,7 @@ Public Class Rooms
             End If
             Pulsante.TextAlign = ContentAlignment.MiddleCenter
             Pulsante.Text = Stringa_Room
-            Dim FONT As New Font("Arial", len_button, FontStyle.Bold)
-            Pulsante.Font = FONT
+            Pulsante.Font = New Font("Arial", len_button, FontStyle.Bold)
             AddHandler Pulsante.Click, AddressOf Bottoncino_Click
         Next i
     End Sub
@@ -365,7 +358,6 @@ Public Class Rooms
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         Try
             Dim myWebClient As New System.Net.WebClient()
-            Dim msgString As New StringBuilder()
             ' Format yyyyMMdd HH:mm, one minute after now, used as the message's reserved time.
             Dim myDate As String = Format(Now.AddMinutes(1), "yyyyMMdd HH:mm")
 
@@ -377,8 +369,8 @@ Public Class Rooms
             ' The message closes after 150 on the TV, as the value is sent to the server.
             myNameValueCollection.Add("closetime", "150")
             myNameValueCollection.Add("reservedtime", myDate)
-            Dim binaryData() As Byte = (myWebClient.UploadValues("http://" & Lynk_Server & ":" & Porta_Server & "/openapi/message",
-            "POST", myNameValueCollection))
+            Dim binaryData() As Byte = myWebClient.UploadValues("http://" & Lynk_Server & ":" & Porta_Server & "/openapi/message",
+            "POST", myNameValueCollection)
             Dim vEncodedResponse As String = New System.Text.UTF8Encoding().GetString(binaryData)
             Dim position_code As Integer = vEncodedResponse.IndexOf("<statuscode>") + 13
             Thread.Sleep(2000)
@@ -427,8 +419,7 @@ Public Class Rooms
             Dim client As New WebClient()
             ' The room goes in a header. The DELETE body is empty.
             client.Headers.Add("roomnumber", Room_Number)
-            Dim request As String = ""
-            Dim resp() As Byte = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/checkout", "DELETE", System.Text.Encoding.UTF8.GetBytes(request))
+            Dim resp() As Byte = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/checkout", "DELETE", System.Text.Encoding.UTF8.GetBytes(""))
             ' The reply is decoded as ASCII. Only the status character is read from it.
             Dim reply As String = System.Text.Encoding.ASCII.GetString(resp)
             Thread.Sleep(2000)
@@ -455,9 +446,8 @@ Public Class Rooms
             client.Headers.Add("roomnumber", Room_Number)
             client.Headers.Add("language", codice_lingua)
             client.Headers.Add("poweron", Power_ON.ToString)
-            Dim request As String = ""
 
-            Dim resp() As Byte = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/multicheckin", "POST", System.Text.Encoding.UTF8.GetBytes(request))
+            Dim resp() As Byte = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/multicheckin", "POST", System.Text.Encoding.UTF8.GetBytes(""))
             ' The reply is decoded as ASCII here too.
             Dim reply As String = System.Text.Encoding.ASCII.GetString(resp)
             Thread.Sleep(2000)

@@ -64,7 +64,7 @@ Public Class Start_Form
     Private Sub Start_Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Module1.File_Rooms = My.Application.Info.DirectoryPath & "\option_rooms.inf"
         Program_Path = My.Application.Info.DirectoryPath
-        Dim MyColumna As DataColumn = New DataColumn("Rooms", Type.GetType("System.String"))
+        Dim MyColumna As DataColumn = New DataColumn("Rooms", GetType(String))
         Module1.Datatable_Rooms.Columns.Add(MyColumna)
         Dim Leggo_Configurazione As String
         Module1.DB_MySQL.ConnectionString = myConnectionString_MySql
@@ -401,15 +401,13 @@ Public Class Start_Form
     End Sub
     Private Sub _Stop_Thread_PMS()
         Me.Timer_PMS.Enabled = True
-        Exit Sub
     End Sub
 #End Region
 #Region "Rooms and Lynk Function"
     Private Function Send_Check_ON_OFF(ByVal Ip_Address As String, ByVal Port_HTTP As String) As Integer 'Controlla lo stato di funzionamento dell'applicazione Server
         Try
             Dim client As New WebClient
-            Dim Nomefile As String = ""
-            Dim responseData As Byte() = client.UploadData("http://" & Ip_Address & ":" & Port_HTTP & "/openapi/hello", "POST", System.Text.Encoding.UTF8.GetBytes(Nomefile))
+            Dim responseData As Byte() = client.UploadData("http://" & Ip_Address & ":" & Port_HTTP & "/openapi/hello", "POST", System.Text.Encoding.UTF8.GetBytes(""))
             Dim srcHTML As String = System.Text.Encoding.ASCII.GetString(responseData)
             Threading.Thread.Sleep(3000)
             ' IndexOf is 0-based and the tag is 12 characters long, while Mid is 1-based, hence +
@@ -489,7 +487,6 @@ Public Class Start_Form
     Private Sub Send_Message_PMS(ByVal roomlist As String, ByVal TextMessage As String, ByVal Port_HTTP As String)
         Try
             Dim client As New WebClient
-            Dim builder As New StringBuilder()
             Dim Data_Send As String
             If Samsung_System = "Lynk Sinc 3" Then
                 ' The message is reserved one minute ahead. Only the system value tested here gets
@@ -520,8 +517,7 @@ Public Class Start_Form
         Try
             Dim client As New WebClient
             client.Headers.Add("roomnumber", Room_Number)
-            Dim Nomefile As String = ""
-            Dim responseData As Byte() = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/checkout", "DELETE", System.Text.Encoding.UTF8.GetBytes(Nomefile))
+            Dim responseData As Byte() = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/checkout", "DELETE", System.Text.Encoding.UTF8.GetBytes(""))
             Dim srcHTML As String = System.Text.Encoding.ASCII.GetString(responseData)
             Dim position As Integer = srcHTML.IndexOf("<statuscode>") + 13
 
@@ -547,8 +543,7 @@ Public Class Start_Form
             client.Headers.Add("roomnumber", Room_Number)
             client.Headers.Add("language", MyLing)
             client.Headers.Add("poweron", Power_ON.ToString)
-            Dim Nomefile As String = ""
-            Dim responseData As Byte() = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/multicheckin", "POST", System.Text.Encoding.UTF8.GetBytes(Nomefile))
+            Dim responseData As Byte() = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/multicheckin", "POST", System.Text.Encoding.UTF8.GetBytes(""))
             Dim srcHTML As String = System.Text.Encoding.ASCII.GetString(responseData)
             Dim position As Integer = srcHTML.IndexOf("<statuscode>") + 13
 
@@ -563,8 +558,7 @@ Public Class Start_Form
         Try
             Dim client As New WebClient
             client.Headers.Add("roomnumber", Room_Number)
-            Dim Nomefile As String = ""
-            Dim responseData As Byte() = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/roominfo", "POST", System.Text.Encoding.UTF8.GetBytes(Nomefile))
+            Dim responseData As Byte() = client.UploadData("http://" & Lynk_Server & ":" & Port_HTTP & "/openapi/roominfo", "POST", System.Text.Encoding.UTF8.GetBytes(""))
             Dim srcHTML As String = System.Text.Encoding.ASCII.GetString(responseData)
             Threading.Thread.Sleep(2000)
             Dim position As Integer = srcHTML.IndexOf("<statuscode>") + 13
