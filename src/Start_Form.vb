@@ -32,17 +32,17 @@ Public Class Start_Form
             Me.Btn_Buy_License.Text = "Buy License"
         End If
     End Sub
-    Private Sub Server_Connectted()
+    Private Sub Server_Connected()
         If Me.InvokeRequired Then
-            Me.Invoke(New Status_Image_Server(AddressOf Server_Connectted))
+            Me.Invoke(New Status_Image_Server(AddressOf Server_Connected))
         Else
             Me.Picture_Connesso.Visible = True
             Me.Picture_Disconnesso.Visible = False
         End If
     End Sub
-    Private Sub Server_DiscConnectted()
+    Private Sub Server_Disconnected()
         If Me.InvokeRequired Then
-            Me.Invoke(New Status_Image_Server(AddressOf Server_DiscConnectted))
+            Me.Invoke(New Status_Image_Server(AddressOf Server_Disconnected))
         Else
             Me.Picture_Connesso.Visible = False
             Me.Picture_Disconnesso.Visible = True
@@ -115,7 +115,7 @@ Public Class Start_Form
             End If
             ' The first PMS check starts at once, before the update check. Timer_PMS repeats it
             ' afterwards.
-            Eseguo_Tread_Check_PMS()
+            Eseguo_Thread_Check_PMS()
             If Verifica_Internet_Base() = True Then
                 If check_Update_Online() = True Then
                     Module1.Web_Update()
@@ -199,7 +199,7 @@ Public Class Start_Form
     End Sub
 
     ''' <summary>
-    ''' Runs on a worker thread. Timer_PMS stays off from Eseguo_Tread_Check_PMS until the Invoke at
+    ''' Runs on a worker thread. Timer_PMS stays off from Eseguo_Thread_Check_PMS until the Invoke at
     ''' the end (or after a failed read of the export file), so two runs never overlap.
     ''' </summary>
     Private Sub Check_PMS()
@@ -207,7 +207,7 @@ Public Class Start_Form
         ' Label_d holds the licence days left. Below 1 the licence has expired, and no PMS record
         ' is read or sent.
         If Me.Label_d.Text < 1 Then
-            Server_DiscConnectted()
+            Server_Disconnected()
             Dim Gior As Integer = Me.Label_d.Text
             If First_AVV = False Then
                 If LANGUAGE_APP = "English" Then
@@ -221,9 +221,9 @@ Public Class Start_Form
             ' the server down and leaves the export file untouched this run.
             Result_Check = Send_Check_ON_OFF(Lynk_Server, Porta_Server)
             If Result_Check <> 0 Then
-                Server_DiscConnectted()
+                Server_Disconnected()
             Else
-                Server_Connectted()
+                Server_Connected()
                 Dim File_Test As String = Pms_File
                 If File.Exists(Pms_File) Then
                     Dim myString() As String = New String(1) {}
@@ -394,7 +394,7 @@ Public Class Start_Form
     ''' The timer is switched off before the thread starts and only switched back on by
     ''' _Stop_Thread_PMS. So the 60 s interval counts from the end of one run, not its start.
     ''' </summary>
-    Private Sub Eseguo_Tread_Check_PMS()
+    Private Sub Eseguo_Thread_Check_PMS()
         Me.Timer_PMS.Enabled = False
         Dim mythread As New System.Threading.Thread(AddressOf Check_PMS)
         mythread.Start()
@@ -568,7 +568,7 @@ Public Class Start_Form
         End Try
     End Function
     Private Sub Timer_PMS_Tick(sender As Object, e As EventArgs) Handles Timer_PMS.Tick
-        Eseguo_Tread_Check_PMS()
+        Eseguo_Thread_Check_PMS()
     End Sub
     Private Sub TxT_log_TextChanged(sender As Object, e As EventArgs) Handles TxT_log.TextChanged
         ' The log is cleared rather than trimmed, so all earlier entries vanish at once. Setting
