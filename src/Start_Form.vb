@@ -226,7 +226,7 @@ Public Class Start_Form
                 Server_Connected()
                 Dim File_Test As String = Pms_File
                 If File.Exists(Pms_File) Then
-                    Dim myString() As String = New String(1) {}
+                    Dim myString() As String = New String(0) {}
                     Try
                         ' With deletion on, the whole export file is read and then deleted. With it
                         ' off, only the lines added since the marker are read, from out_file.txt.

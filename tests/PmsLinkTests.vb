@@ -52,14 +52,22 @@ Public Class PmsLinkTests
             RunChild("run")
             Assert.True(File.Exists(Path.Combine(Folder, "export.txt")))
             Assert.Equal("XM;106;Hi", ReadFile("breackpoint.txt").Trim())
-            Assert.Equal({"GI;107", "XM;106;Hi"}, File.ReadAllLines(Path.Combine(Folder, "out_file.txt")))
             Assert.DoesNotContain("room=105", NewLynkRequests(since))
             Assert.DoesNotContain("room=107", NewLynkRequests(since))
             Return
         End If
-        Dim log As String = RunFirstCheck("Send Message to Room:106").TxT_log.Text
-        Assert.Contains("Send Message to Room:106 - Result from server: Room unoccupied", log)
-        Assert.DoesNotContain("Check-IN", log)
+        Dim main As Start_Form = RunFirstCheck("Send Message to Room:106")
+        Assert.Contains("Send Message to Room:106 - Result from server: Room unoccupied", main.TxT_log.Text)
+        Assert.DoesNotContain("Check-IN", main.TxT_log.Text)
+        Assert.Equal({"GI;107", "XM;106;Hi"}, File.ReadAllLines(Path.Combine(Folder, "out_file.txt")))
+        ' A run with no line after the marker sends nothing and logs no error.
+        Pump(20000, Function() main.Timer_PMS.Enabled)
+        Dim idleSince As Integer = LynkRequests()
+        Dim logSince As Integer = main.TxT_log.TextLength
+        Raise(main, "Timer_PMS_Tick")
+        Pump(20000, Function() main.Timer_PMS.Enabled)
+        Assert.DoesNotContain("room=1", NewLynkRequests(idleSince))
+        Assert.DoesNotContain("Error:", main.TxT_log.Text.Substring(logSince))
     End Sub
 
     <Fact>
